@@ -127,6 +127,13 @@ Public Class thumbnails
     Public Property maxres As thumbnail
 End Class
 
+Public Class thumbnail
+    Public Property url As String
+End Class
+
+Public Class localized
+End Class
+
 Public Class contentDetailVd
     ''' <summary>
     ''' Duration is kept as the raw text from the reply and is not parsed here.
