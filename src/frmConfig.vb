@@ -705,7 +705,7 @@ Public Class frmConfig
                 ChUserType = ChMatch.Groups.Item(1).ToString
                 Dim ChID As String = ChMatch.Groups.Item(2).ToString
                 ' A "channel" URL queries by id and a "user" URL queries by forUsername.
-                JSM = GetWebDocument("https://www.googleapis.com/youtube/v3/channels?part=snippet&" _
+                JSM = GetWebDocument(My.Settings.YouTubeApiUrl & "channels?part=snippet&" _
                                      & If(ChUserType.Equals("channel") = True, "id", "forUsername") _
                                      & "=" & ChID & "&key=YOUR_API_KEY&maxResult=50")
                 JSO = DeseriJSON(Of ChannelResult)(JSM)

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Net
 Imports System.Runtime.Serialization.Json
+Imports System.Text.RegularExpressions
 
 ''' <summary>メイン画面クラス</summary>
 ''' <remarks></remarks>
@@ -46,8 +47,14 @@ Public Class frmMain
     ''' <summary>ログインで取得した認証コード</summary>
     Friend AuthCode As String
     ''' <summary>チャンネル情報の保存先</summary>
-    Private ReadOnly ChannelFile As String = Path.Combine(Application.LocalUserAppDataPath, "Channels.xml")
-    Private ReadOnly ChannelSerializer As New Xml.Serialization.XmlSerializer(GetType(ST_Channels()))
+    Friend Shared ReadOnly ChannelFile As String = Path.Combine(Application.LocalUserAppDataPath, "Channels.xml")
+    Private Shared ReadOnly ChannelSerializer As New Xml.Serialization.XmlSerializer(GetType(ST_Channels()))
+    ''' <summary>再生中チャンネルの動画ID一覧</summary>
+    Friend Videos As New List(Of String)
+    ''' <summary>再生中の動画の添字</summary>
+    Private VideoIndex As Integer
+    ''' <summary>再生中チャンネルの各動画の再生時間（秒、0は動画の長さ）</summary>
+    Private PlayTime As Integer
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Location = My.Settings.Location
@@ -59,6 +66,12 @@ Public Class frmMain
             End Using
         End If
         ShowChannelList()
+        LoadCategories()
+        '起動時電源ON
+        If My.Settings.TurnOn AndAlso Channels IsNot Nothing Then
+            lsbxChannels.SelectedIndex = Array.FindIndex(Channels, Function(ch) ch.Number = My.Settings.DefaultChannel)
+            chkbPower.Checked = True
+        End If
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
@@ -87,6 +100,102 @@ Public Class frmMain
             picbIcon.Image = BytesToBitmap(Channels(lsbxChannels.SelectedIndex).Icon)
             lablChannel.Text = lsbxChannels.SelectedItem.ToString
         End If
+        If chkbPower.Checked Then
+            PlayChannel()
+        End If
+    End Sub
+    ''' <summary>電源スイッチ切り替え時</summary>
+    Private Sub chkbPower_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbPower.CheckedChanged
+        If chkbPower.Checked Then
+            PlayChannel()
+        Else
+            tmrPlay.Stop()
+            webPlayer.Navigate("about:blank")
+            lablTitle.Text = ""
+        End If
+    End Sub
+    ''' <summary>再生時間経過時、次の動画へ（最後の次は最初）</summary>
+    Private Sub tmrPlay_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPlay.Tick
+        tmrPlay.Stop()
+        VideoIndex = (VideoIndex + 1) Mod Videos.Count
+        PlayVideo()
+    End Sub
+    ''' <summary>選択中のチャンネルの動画一覧を取得して最初の動画から再生</summary>
+    Private Sub PlayChannel()
+        tmrPlay.Stop()
+        Videos.Clear()
+        If lsbxChannels.SelectedIndex >= 0 Then
+            Dim Ch As ST_Channels = Channels(lsbxChannels.SelectedIndex)
+            PlayTime = Ch.PlayTime
+            Try
+                Videos = GetVideoList(Ch)
+            Catch ex As Exception
+                lablTitle.Text = "動画一覧を取得できませんでした"
+                Return
+            End Try
+            If Ch.PlayOrder = EN_PlayOrder.PORD_RANDOM Then
+                Dim R As New Random
+                Videos = Videos.OrderBy(Function(v) R.Next).ToList
+            End If
+        End If
+        If Videos.Count = 0 Then
+            lablTitle.Text = "再生できる動画がありません"
+            Return
+        End If
+        VideoIndex = 0
+        PlayVideo()
+    End Sub
+    ''' <summary>現在の動画を再生し、次の動画までの時間を設定</summary>
+    Private Sub PlayVideo()
+        Try
+            Dim JSO As VideoResult = DeseriJSON(Of VideoResult)(GetWebDocument(My.Settings.YouTubeApiUrl & "videos?part=snippet,contentDetails&id=" _
+                                                                              & Videos(VideoIndex) & "&key=YOUR_API_KEY"))
+            lablTitle.Text = JSO.items(0).snippet.title
+            webPlayer.Navigate("https://www.youtube.com/embed/" & Videos(VideoIndex) & "?autoplay=1")
+            ' 再生時間の指定がないときは動画の長さ（ISO 8601形式、例：PT4M13S）
+            tmrPlay.Interval = If(PlayTime > 0, PlayTime * 1000, Xml.XmlConvert.ToTimeSpan(JSO.items(0).contentDetails.duration).TotalMilliseconds)
+            tmrPlay.Start()
+        Catch ex As Exception
+            lablTitle.Text = "動画情報を取得できませんでした"
+        End Try
+    End Sub
+    ''' <summary>チャンネルの動画ID一覧を取得</summary>
+    Private Function GetVideoList(ByVal Ch As ST_Channels) As List(Of String)
+        Select Case Ch.Type
+            Case EN_ChannelType.CTYP_SEARCH
+                Dim JSO As SearchResult = DeseriJSON(Of SearchResult)(GetWebDocument(My.Settings.YouTubeApiUrl & "search?part=id&type=video&maxResults=50&q=" _
+                    & Uri.EscapeDataString(Ch.TypeOption) & "&regionCode=" & My.Settings.Area & "&relevanceLanguage=" & My.Settings.Language & "&key=YOUR_API_KEY"))
+                Return JSO.items.Select(Function(it) it.id.videoId).ToList
+            Case EN_ChannelType.CTYP_LIST
+                Return GetPlaylistVideos(Regex.Match(Ch.TypeOption, "[\&\?]list=([^&#]+)").Groups(1).Value)
+            Case EN_ChannelType.CTYP_CHANNEL
+                Dim ChMatch As Match = Regex.Match(Ch.TypeOption, "^http://www\.youtube\.com/(channel|user)/([^\?]+)")
+                Dim JSO As ChannelResult = DeseriJSON(Of ChannelResult)(GetWebDocument(My.Settings.YouTubeApiUrl & "channels?part=contentDetails&" _
+                    & If(ChMatch.Groups(1).Value = "channel", "id", "forUsername") & "=" & ChMatch.Groups(2).Value & "&key=YOUR_API_KEY"))
+                If JSO.items.Length > 0 Then
+                    Return GetPlaylistVideos(JSO.items(0).contentDetails.relatedPlaylists.uploads)
+                End If
+        End Select
+        ' フィードはサポートされなくなったため動画なし
+        Return New List(Of String)
+    End Function
+    ''' <summary>再生リストの動画ID一覧を取得</summary>
+    Private Function GetPlaylistVideos(ByVal ListID As String) As List(Of String)
+        Dim JSO As PlaylistResult = DeseriJSON(Of PlaylistResult)(GetWebDocument(My.Settings.YouTubeApiUrl & "playlistItems?part=contentDetails&maxResults=50&playlistId=" _
+                                                                                & ListID & "&key=YOUR_API_KEY"))
+        Return JSO.items.Select(Function(it) it.contentDetails.videoId).ToList
+    End Function
+    ''' <summary>設定の言語と地域でカテゴリー一覧を取得（サーバに接続できないときは空）</summary>
+    Private Sub LoadCategories()
+        Categories.Clear()
+        Try
+            Dim JSO As VideoResult = DeseriJSON(Of VideoResult)(GetWebDocument(My.Settings.YouTubeApiUrl & "videoCategories?part=snippet&hl=" _
+                                                                              & My.Settings.Language & "&regionCode=" & My.Settings.Area & "&key=YOUR_API_KEY"))
+            For Each it As itemVd In JSO.items
+                Categories(it.id) = it.snippet.title
+            Next
+        Catch ex As Exception
+        End Try
     End Sub
     ''' <summary>設定画面の内容を保存して反映（設定画面の適用ボタンからも呼ばれる）</summary>
     Friend Sub SaveConfig()
@@ -105,6 +214,7 @@ Public Class frmMain
         Opacity = My.Settings.Opacity / 100.0
         TopMost = My.Settings.TopMost
         ShowChannelList()
+        LoadCategories()
     End Sub
     ''' <summary>チャンネル一覧を更新表示</summary>
     Private Sub ShowChannelList()
