@@ -76,6 +76,9 @@ Public Class frmMain
 
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         My.Settings.Location = Location
+        ' Mono saves a string setting that was never assigned as empty; assigning keeps the default.
+        My.Settings.Area = My.Settings.Area
+        My.Settings.Language = My.Settings.Language
     End Sub
     ''' <summary>設定ボタンクリック時</summary>
     Private Sub butnConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butnConfig.Click
