@@ -367,7 +367,6 @@ Partial Class frmConfig
         Me.nmudPlayTime.Name = "nmudPlayTime"
         Me.nmudPlayTime.Size = New System.Drawing.Size(53, 19)
         Me.nmudPlayTime.TabIndex = 24
-        Me.nmudPlayTime.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ttipMain.SetToolTip(Me.nmudPlayTime, "「各動画の再生時間を指定する」をONにしたときの再生時間を指定します。")
         Me.nmudPlayTime.Value = New Decimal(New Integer() {60, 0, 0, 0})
         '
@@ -589,7 +588,6 @@ Partial Class frmConfig
         Me.nmudNumber.Name = "nmudNumber"
         Me.nmudNumber.Size = New System.Drawing.Size(40, 19)
         Me.nmudNumber.TabIndex = 11
-        Me.nmudNumber.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ttipMain.SetToolTip(Me.nmudNumber, "チャンネルの番号です。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "他のチャンネルと重複していなければユーザが自由に設定できます。")
         Me.nmudNumber.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
@@ -619,7 +617,6 @@ Partial Class frmConfig
         'butnOK
         '
         Me.butnOK.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.butnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.butnOK.Location = New System.Drawing.Point(329, 396)
         Me.butnOK.Name = "butnOK"
         Me.butnOK.Size = New System.Drawing.Size(92, 31)

@@ -284,10 +284,8 @@ Public Class frmConfig
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub butnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butnOK.Click
-        If CheckGeneralSettings() = False Then
-            ' butnOK has DialogResult.OK set in the designer, and resetting it to None keeps the
-            ' dialog open.
-            DialogResult = Windows.Forms.DialogResult.None
+        If CheckGeneralSettings() = True Then
+            DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
     ''' <summary>適用ボタンクリック時</summary>

@@ -57,19 +57,30 @@ Public Class GeneralSettingsTests
         Settings.Language = "xx"
         Dim Main = NewMain(Channel(1, frmMain.EN_ChannelType.CTYP_SEARCH, "jazz"))
         Dim Texts As List(Of String) = Nothing
-        Dim OpenAfterOk As Boolean
+        Dim OpenAfterErrors As Boolean
+        Dim SavedAfterErrors As Boolean
         InConfig(Main, Sub(Dlg)
                            Dlg.chkbTurnOn.Checked = True
                            Texts = AnswerBox(DialogResult.OK)
                            Dlg.butnOK.PerformClick()
                            AnswerBox(DialogResult.OK)
                            Dlg.butnApply.PerformClick()
-                           OpenAfterOk = Dlg.Visible
-                           Dlg.butnCancel.PerformClick()
+                           ' Once the dialog's message loop has run again, it is still open.
+                           WhenShown(Function(F) F Is Dlg,
+                                     Sub(F)
+                                         OpenAfterErrors = True
+                                         SavedAfterErrors = Settings.TurnOn OrElse Settings.Area <> "XX"
+                                         Dlg.lsbxChannels.SelectedIndex = 0
+                                         Dlg.cbobArea.SelectedItem = "米国"
+                                         Dlg.cbobLanguage.SelectedItem = "English"
+                                         Dlg.butnOK.PerformClick()
+                                     End Sub)
                        End Sub)
         Assert.Equal({"入力エラー：" & vbCrLf & "初期表示チャンネルが選択されていません" & vbCrLf & "地域が選択されていません" & vbCrLf & "言語が選択されていません"}, Texts)
-        Assert.True(OpenAfterOk)
-        Assert.False(Settings.TurnOn)
-        Assert.Equal("XX", Settings.Area)
+        Assert.True(OpenAfterErrors)
+        Assert.False(SavedAfterErrors)
+        Assert.True(Settings.TurnOn)
+        Assert.Equal(1, Settings.DefaultChannel)
+        Assert.Equal("US", Settings.Area)
     End Sub
 End Class
