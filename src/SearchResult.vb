@@ -114,16 +114,21 @@ Public Class snippet
     Public Property defaultAudioLanguage As String
 End Class
 
+<DataContract>
 Public Class thumbnails
     ''' <summary>
     ''' Default is a reserved word in Visual Basic, so the property takes a leading underscore and
-    ''' the attribute supplies the serialized name.
+    ''' the attribute supplies the serialized name. The data contract makes every member need one.
     ''' </summary>
-    <DataMember(Name:="Default")>
+    <DataMember(Name:="default")>
     Public Property _default As thumbnail
+    <DataMember>
     Public Property medium As thumbnail
+    <DataMember>
     Public Property high As thumbnail
+    <DataMember>
     Public Property standard As thumbnail
+    <DataMember>
     Public Property maxres As thumbnail
 End Class
 

@@ -209,7 +209,7 @@ Public Class frmConfig
             ' the server, No falls through to the file dialog, and Cancel quits.
             Dim Resp As MsgBoxResult = MsgBox("YouTubeチャンネルのアイコンをサーバから取得しますか？", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton3 + MsgBoxStyle.Question Or MsgBoxStyle.AbortRetryIgnore, "確認")
             If Resp = MsgBoxResult.Yes Then
-                Dim ChImg As Byte() = GetChannelIcon(txtbChOption.Text)
+                Dim ChImg As Byte() = GetChannelIcon(txtbChOption.Text.Trim)
                 If ChImg Is Nothing Then
                     Exit Sub
                 End If
@@ -224,6 +224,7 @@ Public Class frmConfig
             '画像を取り込み元で縮小
             ImgBmpOrg = New Bitmap(opfdIcon.FileName)
             ImgBmp = New Bitmap(ImgBmpOrg, 32, 32)
+            ImgBmpOrg.Dispose()
             '縮小後の画像を設定
             picbIcon.Image = ImgBmp
         End If
@@ -355,6 +356,8 @@ Public Class frmConfig
     ''' <summary>チャンネル一覧,チャンネル管理リストを更新表示</summary>
     ''' <remarks></remarks>
     Private Sub ShowChannelList()
+        ' The default channel chosen in the list stays selected, else the saved one is selected.
+        Dim DefNum As Integer = If(lsbxChannels.SelectedIndex < 0, My.Settings.DefaultChannel, CInt(Val(lsbxChannels.SelectedItem)))
         'チャンネル一覧をクリア
         lsbxChannels.Items.Clear()
         'チャンネル管理一覧をクリア
@@ -375,7 +378,7 @@ Public Class frmConfig
                 ChText = it.Number.ToString & " : " & it.Name
                 SelIndex = lsbxChannels.Items.Add(ChText)
                 'デフォルトチャンネルを初期表示項目として選択
-                If My.Settings.DefaultChannel = it.Number Then
+                If DefNum = it.Number Then
                     lsbxChannels.SelectedIndex = SelIndex
                 End If
             Next
@@ -449,11 +452,12 @@ Public Class frmConfig
         Dim FndErr As Boolean = False
         Dim EList As New List(Of String)
         Dim EObj As Control = Nothing
-        ' Only Add checks for a used number. For Set, the selected channel's own number would
-        ' always match itself.
-        If sender.Equals(butnAdd) = True AndAlso CfChannels IsNot Nothing Then
-            For Each ch As ST_Channels In CfChannels
-                If ch.Number = nmudNumber.Value Then
+        ' Add checks every channel for a used number. Set skips the selected channel, whose own
+        ' number always matches itself.
+        If CfChannels IsNot Nothing Then
+            For i As Integer = 0 To UBound(CfChannels)
+                If CfChannels(i).Number = nmudNumber.Value _
+                    AndAlso Not (sender.Equals(butnSet) AndAlso lsvwChannels.SelectedIndices.Contains(i)) Then
                     '登録済みの番号が入力されているときはエラー
                     FndErr = True
                     EObj = nmudNumber
@@ -632,7 +636,8 @@ Public Class frmConfig
                     For i As Integer = 0 To cbobFeedCategory.Items.Count - 1
                         ' The combo holds display names, so the saved category ID is turned into
                         ' its name before matching.
-                        If cbobFeedCategory.Items(i).ToString = frmMain.Categories(.FeedCategory) Then
+                        ' A feed that is not by category stores Nothing, which no category matches.
+                        If .FeedCategory IsNot Nothing AndAlso cbobFeedCategory.Items(i).ToString = frmMain.Categories(.FeedCategory) Then
                             cbobFeedCategory.SelectedIndex = i
                             Exit For
                         End If

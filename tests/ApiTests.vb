@@ -42,14 +42,22 @@ Public Class ApiTests
         Assert.Same(Icons(3), Icons(4))
         Main.lsbxChannels.SelectedIndex = 0
         Assert.Equal(FromServer.GetPixel(1, 1), CType(Main.picbIcon.Image, Bitmap).GetPixel(1, 1))
+        ' the default thumbnail is read under the reply's lowercase name
+        Dim Reply = frmMain.DeseriJSON(Of ChannelResult)(frmMain.GetWebDocument(Settings.YouTubeApiUrl & "channels?part=snippet&forUsername=jazzcafe"))
+        Assert.EndsWith("/88/88/UCjazzcafe000000000001.png", Reply.items(0).snippet.thumbnails._default.url)
     End Sub
 
     <Fact>
     Public Sub CategoriesAreListedInTheSetLanguage()
-        Dim Main = NewMain()
+        Dim Main = NewMain(Channel(1, frmMain.EN_ChannelType.CTYP_FEED, ""))
         Dim Lists As New List(Of String)
+        Dim FeedShown As String = Nothing
         InConfig(Main, Sub(Dlg)
                            Lists.Add(String.Join(",", Dlg.cbobFeedCategory.Items.Cast(Of String)))
+                           ' a saved feed that is not by category shows no category
+                           Dlg.TabControl1.SelectedIndex = 1
+                           Dlg.lsvwChannels.Items(0).Selected = True
+                           FeedShown = Dlg.rdbtFeed.Checked & Dlg.cbobFeedTarget.SelectedIndex & Dlg.cbobFeedCategory.SelectedIndex
                            Dlg.cbobLanguage.SelectedItem = "English"
                            Dlg.butnOK.PerformClick()
                        End Sub)
@@ -57,6 +65,7 @@ Public Class ApiTests
                            Lists.Add(String.Join(",", Dlg.cbobFeedCategory.Items.Cast(Of String)))
                            Dlg.butnCancel.PerformClick()
                        End Sub)
+        Assert.Equal("True0-1", FeedShown)
         Assert.Equal({"映画とアニメ,音楽,スポーツ,旅行とイベント,ハウツーとスタイル", "Film & Animation,Music,Sports,Travel & Events,Howto & Style"}, Lists)
     End Sub
 End Class

@@ -76,12 +76,12 @@ Public Class ChannelSettingsTests
     End Sub
 
     <Fact>
-    Public Sub InputErrorsAddNothing()
+    Public Sub InputErrorsAddOrUpdateNothing()
         Dim Main = NewMain(Channel(3, frmMain.EN_ChannelType.CTYP_SEARCH, "a"), Channel(7, frmMain.EN_ChannelType.CTYP_SEARCH, "b"),
                            Channel(5, frmMain.EN_ChannelType.CTYP_SEARCH, "c"))
         Dim Proposed As Decimal
         Dim Texts As New List(Of List(Of String))
-        Dim Count As Integer
+        Dim Numbers As String = Nothing
         InConfig(Main, Sub(Dlg)
                            Dlg.TabControl1.SelectedIndex = 1
                            ' the number after the largest, not the first free one
@@ -98,16 +98,21 @@ Public Class ChannelSettingsTests
                            Dlg.nmudNumber.Value = 7
                            Texts.Add(AnswerBox(DialogResult.OK))
                            Dlg.butnAdd.PerformClick()
-                           Count = Dlg.lsvwChannels.Items.Count
+                           ' updating channel 3 to the number of channel 7
+                           Dlg.lsvwChannels.Items(0).Selected = True
+                           Dlg.nmudNumber.Value = 7
+                           Texts.Add(AnswerBox(DialogResult.OK))
+                           Dlg.butnSet.PerformClick()
+                           Numbers = String.Join(",", Dlg.lsvwChannels.Items.Cast(Of ListViewItem).Select(Function(I) I.Text))
                            Dlg.butnCancel.PerformClick()
                        End Sub)
         Assert.Equal(8D, Proposed)
         Assert.Equal({"チャンネル名が入力されていません", "検索ワードが指定されていません", "再生リストURLが指定されていません",
                       "指定されたURLはYouTubeの再生リストのURLではなさそうです", "YouTubeチャンネルURLが指定されていません",
                       "指定されたURLはYouTubeチャンネルのURLではなさそうです",
-                      "番号「7」はすでに登録済みです" & vbCrLf & "チャンネル名が入力されていません"},
+                      "番号「7」はすでに登録済みです" & vbCrLf & "チャンネル名が入力されていません", "番号「7」はすでに登録済みです"},
                      Texts.SelectMany(Function(T) T).Select(Function(T) T.Replace("入力エラー：" & vbCrLf, "")))
-        Assert.Equal(3, Count)
+        Assert.Equal("3,7,5", Numbers)
     End Sub
 
     <Fact>

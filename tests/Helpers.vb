@@ -135,9 +135,9 @@ Friend Module Helpers
         Loop
     End Sub
 
-    ''' <summary>An image file of one colour.</summary>
+    ''' <summary>An image file of one colour, in a folder of its own that the file dialog lists quickly.</summary>
     Friend Function ImageFile(ByVal Fill As Color) As String
-        Dim Name As String = Path.Combine(Path.GetTempPath, "youtv-icon-" & Fill.Name & ".png")
+        Dim Name As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath, "youtv-icons")).FullName, Fill.Name & ".png")
         Using Img As New Bitmap(64, 48), G As Graphics = Graphics.FromImage(Img)
             G.Clear(Fill)
             Img.Save(Name, Imaging.ImageFormat.Png)
