@@ -221,11 +221,15 @@ Public Class frmMain
     End Sub
     ''' <summary>チャンネル一覧を更新表示</summary>
     Private Sub ShowChannelList()
+        ' The chosen channel is chosen again (and plays with its saved settings); a removed one stops.
+        Dim Chosen As Integer = If(lsbxChannels.SelectedIndex < 0, -1, CInt(Val(lsbxChannels.SelectedItem)))
+        lsbxChannels.SelectedIndex = -1
         lsbxChannels.Items.Clear()
         If Channels IsNot Nothing Then
             For Each it As ST_Channels In Channels
                 lsbxChannels.Items.Add(it.Number.ToString & " : " & it.Name)
             Next
+            lsbxChannels.SelectedIndex = Array.FindIndex(Channels, Function(ch) ch.Number = Chosen)
         End If
     End Sub
     ''' <summary>Webから文書を取得</summary>

@@ -72,6 +72,33 @@ Public Class WatchingTests
     End Sub
 
     <Fact>
+    Public Sub SavingTheSettingsPlaysTheChosenChannelAgainOrStopsWhenItIsRemoved()
+        Dim Main = NewMain(Channel(1, EN_ChannelType.CTYP_SEARCH, "jazz piano"),
+                           Channel(2, EN_ChannelType.CTYP_LIST, "http://www.youtube.com/playlist?list=PLmorning00000000000001"))
+        Main.chkbPower.Checked = True
+        Main.lsbxChannels.SelectedIndex = 1
+        InConfig(Main, Sub(Dlg)
+                           Dlg.TabControl1.SelectedIndex = 1
+                           Dlg.lsvwChannels.Items(1).Selected = True
+                           Dlg.txtbName.Text = "朝"
+                           Dlg.butnSet.PerformClick()
+                           Dlg.butnOK.PerformClick()
+                       End Sub)
+        Assert.Equal(1, Main.lsbxChannels.SelectedIndex)
+        Assert.Equal("2 : 朝", Main.lablChannel.Text)
+        Assert.Equal("味噌汁の基本", Main.lablTitle.Text)
+        InConfig(Main, Sub(Dlg)
+                           Dlg.TabControl1.SelectedIndex = 1
+                           Dlg.lsvwChannels.Items(1).Selected = True
+                           AnswerBox(DialogResult.Yes)
+                           Dlg.butnRemove.PerformClick()
+                           Dlg.butnOK.PerformClick()
+                       End Sub)
+        Assert.Equal("", Main.lablChannel.Text)
+        Assert.Equal("再生できる動画がありません", Main.lablTitle.Text)
+    End Sub
+
+    <Fact>
     Public Sub NoVideosOrNoServerLeaveAMessage()
         Dim Main = NewMain(Channel(1, EN_ChannelType.CTYP_CHANNEL, "http://www.youtube.com/user/quietroom"),
                            New ST_Channels With {.Number = 2, .Type = EN_ChannelType.CTYP_FEED, .Icon = Channel(2, 0, "").Icon})
