@@ -204,10 +204,9 @@ Public Class frmConfig
         Dim ImgBmp As Bitmap
         If rdbtChannel.Checked = True _
             AndAlso System.Text.RegularExpressions.Regex.IsMatch(txtbChOption.Text.Trim, "^http://www\.youtube\.com/(user|channel)/.+") = True Then
-            ' The style adds up to 547 with the OkCancel bit (1) OR AbortRetryIgnore (2) giving 3,
-            ' which is YesNoCancel, and DefaultButton3 makes Cancel the default. Yes fetches from
-            ' the server, No falls through to the file dialog, and Cancel quits.
-            Dim Resp As MsgBoxResult = MsgBox("YouTubeチャンネルのアイコンをサーバから取得しますか？", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton3 + MsgBoxStyle.Question Or MsgBoxStyle.AbortRetryIgnore, "確認")
+            ' DefaultButton3 makes Cancel the default. Yes fetches from the server, No falls
+            ' through to the file dialog, and Cancel quits.
+            Dim Resp As MsgBoxResult = MsgBox("YouTubeチャンネルのアイコンをサーバから取得しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton3 + MsgBoxStyle.Question, "確認")
             If Resp = MsgBoxResult.Yes Then
                 Dim ChImg As Byte() = GetChannelIcon(txtbChOption.Text.Trim)
                 If ChImg Is Nothing Then
