@@ -419,13 +419,12 @@ Public Class frmConfig
     ''' <remarks></remarks>
     Private Sub BuildCategoryList()
         Dim CKey As String
-        Dim CItm As Integer
         cbobFeedCategory.Items.Clear()
         If frmMain.Categories IsNot Nothing Then
             For Each CKey In frmMain.Categories.Keys
                 ' Items follow the Keys order. GetCategoryID maps a name back to an ID by text, so
                 ' duplicate names resolve to the first key.
-                CItm = cbobFeedCategory.Items.Add(frmMain.Categories.Item(CKey))
+                cbobFeedCategory.Items.Add(frmMain.Categories.Item(CKey))
             Next
         End If
     End Sub
