@@ -259,8 +259,8 @@ Public Class frmConfig
             txtbChOption.Enabled = False
             ttipMain.SetToolTip(txtbChOption, "")
             cbobFeedTarget.Enabled = True
-            ' Category is only meaningful for target index 1, カテゴリー別.
-            cbobFeedCategory.Enabled = cbobFeedTarget.SelectedIndex = 1
+            ' Category is only meaningful for the target カテゴリー別.
+            cbobFeedCategory.Enabled = cbobFeedTarget.SelectedIndex = EN_FeedTarget.FDTG_CATEGORY
             cbobFeedType.Enabled = True
         End If
     End Sub
@@ -269,7 +269,7 @@ Public Class frmConfig
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbobFeedTarget_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbobFeedTarget.SelectedIndexChanged
-        cbobFeedCategory.Enabled = cbobFeedTarget.SelectedIndex = 1
+        cbobFeedCategory.Enabled = cbobFeedTarget.SelectedIndex = EN_FeedTarget.FDTG_CATEGORY
     End Sub
     ''' <summary>再生時間チェックスイッチ変更時</summary>
     ''' <param name="sender"></param>
@@ -516,7 +516,7 @@ Public Class frmConfig
                 EList.Add("フィード対象が選択されていません")
             End If
             ' A category is required only while the combo is enabled, that is when the feed target
-            ' index is 1.
+            ' is カテゴリー別.
             If cbobFeedCategory.Enabled = True AndAlso cbobFeedCategory.SelectedIndex < 0 Then
                 If FndErr = False Then
                     FndErr = True
