@@ -42,7 +42,7 @@ Public Class VideoResult
 End Class
 
 Public Class pageInfo
-    Public Property totalResult As Int32
+    Public Property totalResults As Int32
     Public Property resultsPerPage As Int32
 End Class
 
