@@ -708,7 +708,7 @@ Public Class frmConfig
                 ' A "channel" URL queries by id and a "user" URL queries by forUsername.
                 JSM = GetWebDocument(My.Settings.YouTubeApiUrl & "channels?part=snippet&" _
                                      & If(ChUserType.Equals("channel") = True, "id", "forUsername") _
-                                     & "=" & ChID & "&key=YOUR_API_KEY&maxResult=50")
+                                     & "=" & ChID & "&key=YOUR_API_KEY&maxResults=50")
                 JSO = DeseriJSON(Of ChannelResult)(JSM)
                 ChIcnURL = ""
                 If JSO.items.Length > 0 Then
