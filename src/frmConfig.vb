@@ -586,7 +586,7 @@ Public Class frmConfig
                 ' subtracts 1 to undo this.
                 .FeedType = CType(cbobFeedType.SelectedIndex + 1, EN_FeedType)
             End If
-            .PlayOrder = CInt(IIf(chkbRandom.Checked, EN_PlayOrder.PORD_RANDOM, EN_PlayOrder.PORD_DEFAULT))
+            .PlayOrder = If(chkbRandom.Checked, EN_PlayOrder.PORD_RANDOM, EN_PlayOrder.PORD_DEFAULT)
             ' 0 stands for "play each video to the end", and otherwise the value is 10..900
             ' seconds.
             .PlayTime = CInt(IIf(chkbPlayTime.Checked, nmudPlayTime.Value, 0))
