@@ -180,8 +180,8 @@ Public Class frmConfig
     Private Sub butnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butnRemove.Click
         If lsvwChannels.SelectedItems.Count > 0 Then
             Dim DelIndex As Integer = lsvwChannels.SelectedItems(0).Index
-            Dim RC As DialogResult = MsgBox("このチャンネル情報を削除しますか？" & vbCrLf & vbCrLf & CfChannels(DelIndex).Number.ToString & " : " & CfChannels(DelIndex).Name, MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question)
-            If RC = Windows.Forms.DialogResult.Yes Then
+            Dim RC As MsgBoxResult = MsgBox("このチャンネル情報を削除しますか？" & vbCrLf & vbCrLf & CfChannels(DelIndex).Number.ToString & " : " & CfChannels(DelIndex).Name, MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question)
+            If RC = MsgBoxResult.Yes Then
                 ' Shifts the entries after the deleted one left by one. Deleting index 1 of 5
                 ' copies elements 2..4 onto 1..3.
                 Array.Copy(CfChannels, DelIndex + 1, CfChannels, DelIndex, CfChannels.Length - DelIndex - 1)
